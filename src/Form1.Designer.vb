@@ -1,0 +1,90 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.LabelAP = New System.Windows.Forms.Label
+        Me.ComboBoxAP = New System.Windows.Forms.ComboBox
+        Me.ButtonPorts = New System.Windows.Forms.Button
+        Me.ButtonHelp = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'LabelAP
+        '
+        Me.LabelAP.AutoSize = True
+        Me.LabelAP.Location = New System.Drawing.Point(12, 15)
+        Me.LabelAP.Name = "LabelAP"
+        Me.LabelAP.Size = New System.Drawing.Size(112, 16)
+        Me.LabelAP.TabIndex = 0
+        Me.LabelAP.Text = "Planetarium port"
+        '
+        'ComboBoxAP
+        '
+        Me.ComboBoxAP.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxAP.FormattingEnabled = True
+        Me.ComboBoxAP.Location = New System.Drawing.Point(140, 12)
+        Me.ComboBoxAP.Name = "ComboBoxAP"
+        Me.ComboBoxAP.Size = New System.Drawing.Size(90, 24)
+        Me.ComboBoxAP.TabIndex = 1
+        '
+        'ButtonPorts
+        '
+        Me.ButtonPorts.Location = New System.Drawing.Point(240, 10)
+        Me.ButtonPorts.Name = "ButtonPorts"
+        Me.ButtonPorts.Size = New System.Drawing.Size(75, 27)
+        Me.ButtonPorts.TabIndex = 2
+        Me.ButtonPorts.Text = "Ports"
+        Me.ButtonPorts.UseVisualStyleBackColor = True
+        '
+        'ButtonHelp
+        '
+        Me.ButtonHelp.Location = New System.Drawing.Point(325, 10)
+        Me.ButtonHelp.Name = "ButtonHelp"
+        Me.ButtonHelp.Size = New System.Drawing.Size(75, 27)
+        Me.ButtonHelp.TabIndex = 3
+        Me.ButtonHelp.Text = "Help"
+        Me.ButtonHelp.UseVisualStyleBackColor = True
+        '
+        'Form1
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(414, 50)
+        Me.Controls.Add(Me.ButtonHelp)
+        Me.Controls.Add(Me.ButtonPorts)
+        Me.Controls.Add(Me.ComboBoxAP)
+        Me.Controls.Add(Me.LabelAP)
+        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "MainPos", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Location = My.MySettings.Default.MainPos
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "Form1"
+        Me.Text = "Serial Port To ASCOM"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents LabelAP As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxAP As System.Windows.Forms.ComboBox
+    Friend WithEvents ButtonPorts As System.Windows.Forms.Button
+    Friend WithEvents ButtonHelp As System.Windows.Forms.Button
+End Class
