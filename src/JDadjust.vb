@@ -55,7 +55,7 @@ Module JDadjust
         DEC = 89.37086111111111
         ' Fixed columns: RA as "hh:mm:ss.s" and Dec as "+dd*mm:ss", the same layout the results
         ' are written in.
-        RA = RAtoHours(Mid(RaStr, 1, 2), Mid(RaStr, 4, 2), Mid(RaStr, 7, 3))
+        RA = RAtoHours(Mid(RaStr, 1, 2), Mid(RaStr, 4, 2), Mid(RaStr, 7, 4))
         DEC = DECtoDegs(Mid(DecStr, 1, 1), Mid(DecStr, 2, 2), Mid(DecStr, 5, 2), Mid(DecStr, 8, 2))
         Dim T, TP As Double
         ' T is centuries from B1950.0 to the start epoch, about 0.5 for J2000; TP is centuries
@@ -121,7 +121,7 @@ Module JDadjust
         T0 = JDate(Yr, Mo, Da)
         RA = 11.640266666666665
         DEC = 89.37086111111111
-        RA = RAtoHours(Mid(RaStr, 1, 2), Mid(RaStr, 4, 2), Mid(RaStr, 7, 3))
+        RA = RAtoHours(Mid(RaStr, 1, 2), Mid(RaStr, 4, 2), Mid(RaStr, 7, 4))
         DEC = DECtoDegs(Mid(DecStr, 1, 1), Mid(DecStr, 2, 2), Mid(DecStr, 5, 2), Mid(DecStr, 8, 2))
         Dim T, TP As Double
         T = (T0 - 2433282.423) / 36524.219878
