@@ -22,14 +22,10 @@ Module JDadjust
     Public Function JDate(ByVal Y As Integer, ByVal M As Integer, ByVal D As Single)
         Dim A As Double
         Dim B As Double
-        Dim E As Integer
-        Dim F As Integer
 
         If (M <= 2) Then Y = Y - 1 : M = M + 12
         A = Fix(Y / 100)
         B = 2 - A + Fix(A / 4)
-        E = Y + 4716
-        F = 30.6001 * (M + 1)
         JDate = Fix(365.25 * (Y + 4716)) + Fix(30.6001 * (M + 1)) + D + B - 1524.5
     End Function
 
